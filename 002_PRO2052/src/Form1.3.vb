@@ -14,6 +14,17 @@ Partial Public Class Form1
     Delegate Sub SetTextCallback2(ByVal [messageTextF] As String)
     Delegate Sub SetTextCallback3(ByVal [messageTextH] As String)
 
+    Dim ProCommands, frequency, messages, channel, TrunkString, DelayString, LockoutString, clrTxt As String
+    Dim tempString As String = ""
+    Dim mode As String = ""
+    Dim mode2 As String = ""
+    Dim bankString As String = ""
+    Dim bankMemoryA, bankMemoryB, bankMemoryC, bankMemoryD, bankMemoryE, bankMemoryF, bankMemoryG, bankMemoryH, bankMemoryI, bankMemoryJ As Boolean
+    Dim bankMemoryK, bankMemoryL, bankMemoryM, bankMemoryN, bankMemoryO, bankMemoryP, bankMemoryQ, bankMemoryR, bankMemoryS, bankMemoryT As Boolean
+    Dim trigger, shutdown, squelch, trunk, manualchannel, autochannel, logEnable, connected As Boolean
+    Dim Delay, chanCount, startpos, endpos, LogOneShot, count, connectCount, myBaud, BaudRate1 As Integer
+    Dim channels() As String
+
 
 #End Region '"Class-level Variables"
 
