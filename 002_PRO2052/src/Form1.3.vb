@@ -469,7 +469,7 @@ Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As Syste
         Else
             TextBox6.Text = "0"
         End If
-        TextBox4.Lines = Nothing
+        TextBox4.Lines = New String() {}
         chanCount = 0
         ' Timer2 only reads from the radio while the port is open.
         If (SerialPort1.IsOpen = True) Then
@@ -767,7 +767,7 @@ Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As Syste
             End If
             worknumber = worknumber + 1
         Next
-        ReDim Preserve workResult(workcount - 1)
+        workResult = Array.FindAll(workResult, Function(result) result IsNot Nothing)
         TextBox4.Lines = workResult
         channelsF = Nothing
         '/////////////END OF SORTING///////////////////////////////////////////////////////////////////////////////////////////

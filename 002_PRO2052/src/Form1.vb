@@ -199,8 +199,7 @@ Partial Public Class Form1
         bankMemoryR = False
         bankMemoryS = False
         bankMemoryT = False
-        ' Reset to a single space, not an empty string.
-        bankString = " "
+        bankString = ""
 
         If SerialPort1.IsOpen = True Then
 
