@@ -20,7 +20,8 @@ Public Class SerialPort
     Public Property BaudRate As Integer = 9600
 
     ' Traffic starts only once the program has sent no command for QuietTime, lasts HoldTime and
-    ' is followed by GapTime of silence; the answers to the program's MA and IC don't count.
+    ' is followed by GapTime of silence. MA and IC, which the program sends to ask about the
+    ' traffic, don't count as commands here.
     Private Const QuietTime As Integer = 2500
     Private Const HoldTime As Integer = 1500
     Private Const GapTime As Integer = 1500
