@@ -16,9 +16,9 @@ Public Class JalralioTests
         Using form As New MainForm()
             form.Show()
             form.TextBox4.Text = "1"
-            form.TextBox1.Lines = {"345.25", "", "162.4", "46.5"}
+            form.TextBox1.Text = String.Join(vbCrLf, {"345.25", "", "162.4", "46.5", ""})
             form.Button3.PerformClick()
-            Assert.Equal({"C001 F03452500", "", "C002 F01624000", "C003 F00465000"}, form.TextBox1.Lines)
+            Assert.Equal({"C001 F03452500", "", "C002 F01624000", "C003 F00465000", ""}, form.TextBox1.Lines)
         End Using
     End Sub
 

@@ -58,7 +58,7 @@ Public Class MainForm
                 prefix = CStr(suffix)
             End If
         Next
-        TextBox1.Lines = mystring
+        TextBox1.Text = String.Join(vbCrLf, mystring)
 
     End Sub
 
