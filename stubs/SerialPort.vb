@@ -37,8 +37,11 @@ Public Class SerialPort
     Private scanning As Boolean
     Private trunking As Boolean
     Private inTraffic As Boolean
-    Private lastCommand As Date
-    Private nextTraffic As Date
+    ' Times in milliseconds on a clock that system clock changes don't move.
+    Private ReadOnly clock As Stopwatch = Stopwatch.StartNew()
+    Private lastCommand As Long
+    Private nextTraffic As Long
+    Private worker As Thread
 
     Public Sub New(ByVal container As IContainer)
         container.Add(Me)
@@ -65,7 +68,7 @@ Public Class SerialPort
         If portOpen Then Throw New InvalidOperationException("The port is already open.")
         If String.IsNullOrEmpty(PortName) Then Throw New ArgumentException("The PortName cannot be empty.")
         portOpen = True
-        Dim worker As New Thread(AddressOf Run)
+        worker = New Thread(AddressOf Run)
         worker.IsBackground = True
         worker.Start()
     End Sub
@@ -110,7 +113,7 @@ Public Class SerialPort
 
     Private Function Answer(ByVal command As String) As String
         Dim found As Match
-        If command.Trim() <> "MA" AndAlso command <> "IC" Then lastCommand = Now
+        If command.Trim() <> "MA" AndAlso command <> "IC" Then lastCommand = clock.ElapsedMilliseconds
         Select Case command
             Case "KEY00"
                 scanning = True
@@ -161,21 +164,23 @@ Public Class SerialPort
     End Function
 
     ' Delivers one answer a moment after its command, each in a DataReceived event of its own,
-    ' and makes the traffic of the scan while nothing else is waiting.
+    ' and makes the traffic of the scan while nothing else is waiting. It stops once the port is
+    ' closed, or reopened with a worker of its own.
     Private Sub Run()
-        Do While portOpen
+        Do
             Thread.Sleep(50)
+            If Not portOpen OrElse Thread.CurrentThread IsNot worker Then Exit Do
             Dim arrived As Boolean = False
             SyncLock gate
                 If answers.Count > 0 Then
                     received &= answers.Dequeue()
                     arrived = True
-                ElseIf inTraffic AndAlso Now >= nextTraffic Then
+                ElseIf inTraffic AndAlso clock.ElapsedMilliseconds >= nextTraffic Then
                     inTraffic = False
-                    nextTraffic = Now.AddMilliseconds(GapTime)
+                    nextTraffic = clock.ElapsedMilliseconds + GapTime
                     received &= If(trunking, "ID E", "-") & vbCr
                     arrived = True
-                ElseIf scanning AndAlso Not inTraffic AndAlso Now >= nextTraffic AndAlso Now >= lastCommand.AddMilliseconds(QuietTime) Then
+                ElseIf scanning AndAlso Not inTraffic AndAlso clock.ElapsedMilliseconds >= nextTraffic AndAlso clock.ElapsedMilliseconds >= lastCommand + QuietTime Then
                     arrived = NextHit()
                 End If
             End SyncLock
@@ -190,7 +195,7 @@ Public Class SerialPort
             If memories(number) <> "00000000" AndAlso banks.Contains(Chr(65 + number \ 50)) Then
                 current = number
                 inTraffic = True
-                nextTraffic = Now.AddMilliseconds(HoldTime)
+                nextTraffic = clock.ElapsedMilliseconds + HoldTime
                 received &= If(trunking, "ID S " & TrafficId(), "+") & vbCr
                 Return True
             End If

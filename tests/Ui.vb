@@ -9,9 +9,9 @@ Imports System.Threading
 Module Ui
 
     Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 10) As Boolean
-        Dim deadline As Date = Now.AddSeconds(seconds)
+        Dim waited As Stopwatch = Stopwatch.StartNew()
         Do Until condition()
-            If Now > deadline Then Return False
+            If waited.Elapsed.TotalSeconds > seconds Then Return False
             Application.DoEvents()
             Thread.Sleep(10)
         Loop
