@@ -67,9 +67,9 @@ Public Class SerialPort
     Public Sub Open()
         If portOpen Then Throw New InvalidOperationException("The port is already open.")
         If String.IsNullOrEmpty(PortName) Then Throw New ArgumentException("The PortName cannot be empty.")
-        portOpen = True
         worker = New Thread(AddressOf Run)
         worker.IsBackground = True
+        portOpen = True
         worker.Start()
     End Sub
 
