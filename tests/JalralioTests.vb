@@ -28,6 +28,8 @@ Public Class JalralioTests
             form.Show()
             Assert.Equal({"Characters?"}, Boxes(Sub() form.TextBox4.Text = "a"))
             Assert.Equal("000", form.TextBox4.Text)
+            Assert.Equal({"Characters?"}, Boxes(Sub() form.TextBox4.Text = "1a"))
+            Assert.Equal("000", form.TextBox4.Text)
             Assert.Equal({"The Radio Shack PRO-2052 has 0 to 999 channels"}, Boxes(Sub() form.TextBox4.Text = "1234"))
             Assert.Equal("000", form.TextBox4.Text)
         End Using

@@ -28,6 +28,11 @@ Public Class MainForm
             ' Blank lines use no channel number and stay unset in the output array.
             If TextBox1.Lines(x) = "" Then
             Else
+                ' A channel past 999 stops the run and leaves the list as typed.
+                If prefix.Length > 3 Then
+                    MsgBox("The Radio Shack PRO-2052 has 0 to 999 channels")
+                    Exit Sub
+                End If
                 mystring(x) = "C" & prefix & " F" & (TextBox1.Lines(x))       'create channel plus original frequency number
                 ' Skips the six characters "C", three-digit channel and " F"; this only holds
                 ' while prefix is exactly three characters.
@@ -64,7 +69,7 @@ Public Class MainForm
 
 
     Private Sub TextBox4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox4.TextChanged
-        If TextBox4.Text >= "A" And TextBox4.Text <= "Z" Or TextBox4.Text >= "a" And TextBox4.Text <= "z" Then
+        If TextBox4.Text Like "*[!0-9]*" Then
             MsgBox("Characters?")
             TextBox4.Text = "000"
         End If
