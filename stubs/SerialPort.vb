@@ -4,7 +4,8 @@
 ' it never raises DataReceived and cannot open a pseudo-terminal. So the link and the radio are
 ' one plain class here, with only the members Form1 calls. The radio keeps 1000 channel memories
 ' in banks A to T of 50 channels, answers each command that ends with a carriage return, and
-' while scanning reports traffic on the programmed channels of the selected banks.
+' while scanning reports traffic on the programmed channels of the selected banks. As with a
+' real port, a port name can be open only once at a time and cannot change while open.
 Imports System.ComponentModel
 Imports System.Text.RegularExpressions
 Imports System.Threading
@@ -17,6 +18,14 @@ Public Class SerialPort
     Public Event PinChanged As SerialPinChangedEventHandler
 
     Public Property PortName As String
+        Get
+            Return name
+        End Get
+        Set(ByVal value As String)
+            If portOpen Then Throw New InvalidOperationException("The port is already open.")
+            name = value
+        End Set
+    End Property
     Public Property BaudRate As Integer = 9600
 
     ' Traffic starts only once the program has sent no command for QuietTime, lasts HoldTime and
@@ -26,6 +35,8 @@ Public Class SerialPort
     Private Const HoldTime As Integer = 1500
     Private Const GapTime As Integer = 1500
 
+    Private Shared ReadOnly inUse As New List(Of String)
+    Private name As String
     Private ReadOnly gate As New Object
     Private portOpen As Boolean
     Private received As String = ""
@@ -67,6 +78,8 @@ Public Class SerialPort
     Public Sub Open()
         If portOpen Then Throw New InvalidOperationException("The port is already open.")
         If String.IsNullOrEmpty(PortName) Then Throw New ArgumentException("The PortName cannot be empty.")
+        If inUse.Contains(PortName) Then Throw New UnauthorizedAccessException("Access to the port '" & PortName & "' is denied.")
+        inUse.Add(PortName)
         worker = New Thread(AddressOf Run)
         worker.IsBackground = True
         portOpen = True
@@ -74,6 +87,7 @@ Public Class SerialPort
     End Sub
 
     Public Sub Close()
+        If portOpen Then inUse.Remove(PortName)
         portOpen = False
     End Sub
 
