@@ -42,6 +42,14 @@ Public Class Pro2052Tests
             Assert.Equal(19200, form.SerialPort1.BaudRate)
             Assert.Equal("Connected at 19200", form.Label10.Text)
             Assert.True(form.RadioButton1.Checked)
+            Assert.Equal({"Port already opened"}, Boxes(Sub() form.Button1.PerformClick()))
+            Assert.True(form.SerialPort1.IsOpen)
+            Using other As New Form1()
+                other.Show()
+                other.ComboBox2.Text = "COM1"
+                Assert.Single(Boxes(Sub() other.Button1.PerformClick()))
+                Assert.False(other.SerialPort1.IsOpen)
+            End Using
             Boxes(Sub() form.Close())
         End Using
     End Sub

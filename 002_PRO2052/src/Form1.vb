@@ -89,14 +89,19 @@ Partial Public Class Form1
 
 
 
-        ' PortName and BaudRate can only be changed while the port is closed. CInt throws if the
-        ' speed text is not a whole number.
-        SerialPort1.PortName = ComboBox2.Text
+        ' PortName can only be changed while the port is closed. CInt throws if the speed text is
+        ' not a whole number.
+        If SerialPort1.IsOpen = False Then SerialPort1.PortName = ComboBox2.Text
         SerialPort1.BaudRate = CInt(ComboBox3.Text)
 
         If SerialPort1.IsOpen = False Then
             ' Open throws if the named port is missing or already in use by another program.
-            SerialPort1.Open()
+            Try
+                SerialPort1.Open()
+            Catch ex As Exception
+                MsgBox(ex.Message)
+                Exit Sub
+            End Try
 
             Label10.Text = ("Connected at " & ComboBox3.Text)
             TextBox5.Text = ("Connected at " & ComboBox3.Text)
