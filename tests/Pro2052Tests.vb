@@ -165,6 +165,10 @@ Public Class Pro2052Tests
             form.Button33.PerformClick()
             Assert.True(WaitFor(Function() Not form.Button35.Visible, 15))
             Assert.Equal({"", "C001F03452500T", "C002F01624000T"}, form.TextBox4.Lines)
+            form.TextBox1.Text = "3"
+            Assert.Equal({"starting channel must be less than ending channel"}, Boxes(Sub() form.Button33.PerformClick()))
+            Assert.True(WaitFor(Function() Not form.Button35.Visible, 15))
+            Assert.Equal({"", "C000F00000000T", "C001F03452500T", "C002F01624000T"}, form.TextBox4.Lines)
             Boxes(Sub() form.Close())
         End Using
     End Sub

@@ -460,7 +460,7 @@ Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As Syste
         ' Channels run from 0 to 999, and the start must be below the end. An invalid value resets
         ' its box to 0 and leaves the previous start or end position in place.
         If Startrange >= 0 And Startrange < Endrange And Startrange <= 999 Then
-            startpos = CInt(TextBox1.Text)
+            startpos = Startrange
         Else
             TextBox1.Text = "0"
         End If
