@@ -246,10 +246,16 @@ Public Class Pro2052Tests
             form.SaveFileDialog1.FileName = path
             Boxes(Sub() form.Button32.PerformClick())
             Assert.Equal("C001 F03452500", File.ReadAllText(path))
+            form.TextBox4.Text = "C003 F00465000"
+            Boxes(Sub() form.Button32.PerformClick(), DialogResult.Cancel)
+            Assert.Equal("C001 F03452500", File.ReadAllText(path))
             File.WriteAllText(path, "C002 F01624000")
             form.OpenFileDialog1.FileName = path
             Boxes(Sub() form.Button34.PerformClick())
             Assert.Equal("C002 F01624000", form.TextBox4.Text)
+            form.TextBox4.Text = "C003 F00465000"
+            Boxes(Sub() form.Button34.PerformClick(), DialogResult.Cancel)
+            Assert.Equal("C003 F00465000", form.TextBox4.Text)
         End Using
         File.Delete(path)
     End Sub

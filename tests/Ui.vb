@@ -38,7 +38,14 @@ Module Ui
                         answered.Add(box)
                         Dim message As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                         seen.Add(If(message Is Nothing, box.Text, CStr(message.GetValue(box))))
-                        box.DialogResult = answer
+                        If answer = DialogResult.OK AndAlso box.AcceptButton IsNot Nothing Then
+                            ' A file dialog takes OK only from its own button, which can open a box
+                            ' of its own, so the click comes after this tick.
+                            Dim accept As IButtonControl = box.AcceptButton
+                            box.BeginInvoke(Sub() accept.PerformClick())
+                        Else
+                            box.DialogResult = answer
+                        End If
                     End If
                 Next
             End Sub

@@ -494,7 +494,7 @@ Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As Syste
 
 
     Private Sub Button34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button34.Click
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         OpenFileDialog1.CheckPathExists = True
         Dim Path As String = OpenFileDialog1.FileName.ToString
         Dim DiskText As String
@@ -504,6 +504,8 @@ Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As Syste
         DiskText = My.Computer.FileSystem.ReadAllText(Path)
         If Err.Number = 53 Then
             MsgBox("File does not exist!...  " & Err.Number)
+        ElseIf Err.Number <> 0 Then
+            MsgBox(Err.Description)
         Else
             ' An empty file leaves the current list in TextBox4 unchanged.
             If DiskText > "" Then
@@ -516,7 +518,7 @@ Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As Syste
 
     Private Sub savefile()
         Dim FileLoc As String = ""
-        SaveFileDialog1.ShowDialog()
+        If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then SaveFileDialog1.FileName = ""
         ' A cancelled dialog gives no file name, so nothing is written. An existing file is
         ' overwritten, not appended to.
         If SaveFileDialog1.FileName > "" Then
