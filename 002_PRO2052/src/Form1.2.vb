@@ -618,7 +618,7 @@ trunking:
         End If
 
         If TextBox5.Text.Contains("NG" & Chr(13)) Then
-            TextBox5.Text.Remove(TextBox5.Text.IndexOf("NG"), 2)
+            TextBox5.Text = TextBox5.Text.Remove(TextBox5.Text.IndexOf("NG"), 2)
         End If
         ' And binds tighter than Or, so an "ID E" reply starts the marquee even when the port is
         ' closed.
@@ -840,8 +840,9 @@ trunking:
     End Sub
 
     Private Sub RadioButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.Click
-        ' Cleared first, so the button ends up checked only when a bank was actually added.
-        RadioButton1.Checked = False
+        ' Set to the bank's state first, so the button changes only when a bank was actually added
+        ' or removed.
+        RadioButton1.Checked = bankMemoryA
         If bankMemoryA = False Then
             If bankString.Contains("A") = False Then
                 ' bankString keeps the selected letters in click order, so clicking A and then C
@@ -864,7 +865,7 @@ trunking:
     End Sub
 
     Private Sub RadioButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.Click
-        RadioButton2.Checked = False
+        RadioButton2.Checked = bankMemoryB
         If bankMemoryB = False Then
             If bankString.Contains("B") = False Then
                 bankString = bankString & String.Concat("B")
@@ -883,7 +884,7 @@ trunking:
     End Sub
 
     Private Sub RadioButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton3.Click
-        RadioButton3.Checked = False
+        RadioButton3.Checked = bankMemoryC
         If bankMemoryC = False Then
             If bankString.Contains("C") = False Then
                 bankString = bankString & String.Concat("C")
@@ -902,7 +903,7 @@ trunking:
     End Sub
 
     Private Sub RadioButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton4.Click
-        RadioButton4.Checked = False
+        RadioButton4.Checked = bankMemoryD
         If bankMemoryD = False Then
             If bankString.Contains("D") = False Then
                 bankString = bankString & String.Concat("D")
@@ -921,7 +922,7 @@ trunking:
     End Sub
 
     Private Sub RadioButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton5.Click
-        RadioButton5.Checked = False
+        RadioButton5.Checked = bankMemoryE
         If bankMemoryE = False Then
             If bankString.Contains("E") = False Then
                 bankString = bankString & String.Concat("E")

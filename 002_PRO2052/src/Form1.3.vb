@@ -32,9 +32,9 @@ Partial Public Class Form1
     '** Mode option buttons F thru T
     '*******************************************************
 Private Sub RadioButton6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton6.Click
-        ' A click checks the button before this runs. Unchecking it first means it only shows
-        ' checked once the bank has been added to bankString.
-        RadioButton6.Checked = False
+        ' Setting the button to the bank's state first means it only changes once the bank has
+        ' been added to or removed from bankString.
+        RadioButton6.Checked = bankMemoryF
         ' bankMemoryF records whether F is enabled. The Contains test stops F from being added
         ' twice.
         If Not bankMemoryF Then
@@ -61,7 +61,7 @@ Private Sub RadioButton6_Click(ByVal sender As Object, ByVal e As System.EventAr
 ''' Same toggle as bank F, for bank G.
 ''' </summary>
 Private Sub RadioButton7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton7.Click
-        RadioButton7.Checked = False
+        RadioButton7.Checked = bankMemoryG
         If Not bankMemoryG Then
             If Not bankString.Contains("G") Then
                 Me.bankString += "G"
@@ -83,7 +83,7 @@ Private Sub RadioButton7_Click(ByVal sender As Object, ByVal e As System.EventAr
 ''' Same toggle as bank F, for bank H.
 ''' </summary>
 Private Sub RadioButton8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton8.Click
-        RadioButton8.Checked = False
+        RadioButton8.Checked = bankMemoryH
         If Not bankMemoryH Then
             If Not bankString.Contains("H") Then
                 Me.bankString += "H"
@@ -105,7 +105,7 @@ Private Sub RadioButton8_Click(ByVal sender As Object, ByVal e As System.EventAr
 ''' Same toggle as bank F, for bank I.
 ''' </summary>
 Private Sub RadioButton9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton9.Click
-        RadioButton9.Checked = False
+        RadioButton9.Checked = bankMemoryI
         If Not bankMemoryI Then
             If Not bankString.Contains("I") Then
                 Me.bankString += "I"
@@ -127,7 +127,7 @@ Private Sub RadioButton9_Click(ByVal sender As Object, ByVal e As System.EventAr
 ''' Same toggle as bank F, for bank J.
 ''' </summary>
 Private Sub RadioButton10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton10.Click
-        RadioButton10.Checked = False
+        RadioButton10.Checked = bankMemoryJ
         If Not bankMemoryJ Then
             If Not bankString.Contains("J") Then
                 Me.bankString += "J"
@@ -149,7 +149,7 @@ Private Sub RadioButton10_Click(ByVal sender As Object, ByVal e As System.EventA
 ''' Same toggle as bank F, for bank K.
 ''' </summary>
 Private Sub RadioButton11_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton11.Click
-        RadioButton11.Checked = False
+        RadioButton11.Checked = bankMemoryK
         If Not bankMemoryK Then
             If Not bankString.Contains("K") Then
                 Me.bankString += "K"
@@ -171,7 +171,7 @@ Private Sub RadioButton11_Click(ByVal sender As Object, ByVal e As System.EventA
 ''' Same toggle as bank F, for bank L.
 ''' </summary>
 Private Sub RadioButton12_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton12.Click
-        RadioButton12.Checked = False
+        RadioButton12.Checked = bankMemoryL
         If Not bankMemoryL Then
             If Not bankString.Contains("L") Then
                 Me.bankString += "L"
@@ -193,7 +193,7 @@ Private Sub RadioButton12_Click(ByVal sender As Object, ByVal e As System.EventA
 ''' Same toggle as bank F, for bank M.
 ''' </summary>
 Private Sub RadioButton13_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton13.Click
-        RadioButton13.Checked = False
+        RadioButton13.Checked = bankMemoryM
         If Not bankMemoryM Then
             If Not bankString.Contains("M") Then
                 Me.bankString += "M"
@@ -215,7 +215,7 @@ Private Sub RadioButton13_Click(ByVal sender As Object, ByVal e As System.EventA
 ''' Same toggle as bank F, for bank N.
 ''' </summary>
 Private Sub RadioButton14_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton14.Click
-        RadioButton14.Checked = False
+        RadioButton14.Checked = bankMemoryN
         If Not bankMemoryN Then
             If Not bankString.Contains("N") Then
                 Me.bankString += "N"
@@ -237,7 +237,7 @@ Private Sub RadioButton14_Click(ByVal sender As Object, ByVal e As System.EventA
 ''' Same toggle as bank F, for bank O.
 ''' </summary>
 Private Sub RadioButton15_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton15.Click
-        RadioButton15.Checked = False
+        RadioButton15.Checked = bankMemoryO
         If Not bankMemoryO Then
             If Not bankString.Contains("O") Then
                 Me.bankString += "O"
@@ -259,7 +259,7 @@ Private Sub RadioButton15_Click(ByVal sender As Object, ByVal e As System.EventA
 ''' Same toggle as bank F, for bank P.
 ''' </summary>
 Private Sub RadioButton16_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton16.Click
-        RadioButton16.Checked = False
+        RadioButton16.Checked = bankMemoryP
         If Not bankMemoryP Then
             If Not bankString.Contains("P") Then
                 Me.bankString += "P"
@@ -281,7 +281,7 @@ Private Sub RadioButton16_Click(ByVal sender As Object, ByVal e As System.EventA
 ''' Same toggle as bank F, for bank Q.
 ''' </summary>
 Private Sub RadioButton17_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton17.Click
-        RadioButton17.Checked = False
+        RadioButton17.Checked = bankMemoryQ
         If Not bankMemoryQ Then
             If Not bankString.Contains("Q") Then
                 Me.bankString += "Q"
@@ -303,7 +303,7 @@ Private Sub RadioButton17_Click(ByVal sender As Object, ByVal e As System.EventA
 ''' Same toggle as bank F, for bank R.
 ''' </summary>
 Private Sub RadioButton18_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton18.Click
-        RadioButton18.Checked = False
+        RadioButton18.Checked = bankMemoryR
         If Not bankMemoryR Then
             If Not bankString.Contains("R") Then
                 Me.bankString += "R"
@@ -325,7 +325,7 @@ Private Sub RadioButton18_Click(ByVal sender As Object, ByVal e As System.EventA
 ''' Same toggle as bank F, for bank S.
 ''' </summary>
 Private Sub RadioButton19_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton19.Click
-        RadioButton19.Checked = False
+        RadioButton19.Checked = bankMemoryS
         If Not bankMemoryS Then
             If Not bankString.Contains("S") Then
                 Me.bankString += "S"
@@ -347,7 +347,7 @@ Private Sub RadioButton19_Click(ByVal sender As Object, ByVal e As System.EventA
 ''' Same toggle as bank F, for bank T.
 ''' </summary>
 Private Sub RadioButton20_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton20.Click
-        RadioButton20.Checked = False
+        RadioButton20.Checked = bankMemoryT
         If Not bankMemoryT Then
             If Not bankString.Contains("T") Then
                 Me.bankString += "T"
