@@ -89,12 +89,12 @@ Partial Public Class Form1
 
 
 
-        ' PortName can only be changed while the port is closed. CInt throws if the speed text is
-        ' not a whole number.
-        If SerialPort1.IsOpen = False Then SerialPort1.PortName = ComboBox2.Text
+        ' CInt throws if the speed text is not a whole number.
         SerialPort1.BaudRate = CInt(ComboBox3.Text)
 
         If SerialPort1.IsOpen = False Then
+            ' PortName can only be changed while the port is closed.
+            SerialPort1.PortName = ComboBox2.Text
             ' Open throws if the named port is missing or already in use by another program.
             Try
                 SerialPort1.Open()
