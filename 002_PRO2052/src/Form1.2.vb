@@ -8,11 +8,11 @@ Partial Public Class Form1
         ' ReadExisting returns whatever is buffered. Label1 changes only when exactly "+" or "-"
         ' with a carriage return arrived on its own; longer or split reads leave it as it was.
         messages = SerialPort1.ReadExisting().ToString()
-        If StrComp(messages, "+" & Chr(13)) = 0 Then
+        If StrComp(messages, "+" & vbCr) = 0 Then
             messages = "Talking"
             SetTextMsg(messages)
         End If
-        If StrComp(messages, "-" & Chr(13)) = 0 Then
+        If StrComp(messages, "-" & vbCr) = 0 Then
             messages = "Squelch"
             SetTextMsg(messages)
         End If
@@ -65,7 +65,7 @@ Partial Public Class Form1
             'checks to see if squelch is "open"
             'will read the frequency then
             'handles the squelch settings
-            If StrComp(mode, "01") = 0 And StrComp(frequency, "OK" & Chr(13)) = 0 Or StrComp(mode, "01") = 0 And StrComp(frequency, "NG" & Chr(13)) = 0 Then
+            If StrComp(mode, "01") = 0 And StrComp(frequency, "OK" & vbCr) = 0 Or StrComp(mode, "01") = 0 And StrComp(frequency, "NG" & vbCr) = 0 Then
 
                 format = 0
                 tempString = ""
@@ -74,7 +74,7 @@ Partial Public Class Form1
 
             End If
 
-            If StrComp(mode, "00") = 0 And StrComp(frequency, "OK" & Chr(13)) = 0 Then
+            If StrComp(mode, "00") = 0 And StrComp(frequency, "OK" & vbCr) = 0 Then
 
                 format = 0
                 tempString = ""
@@ -82,12 +82,12 @@ Partial Public Class Form1
                 getchannel()
 
             End If
-            If StrComp(mode, "00") = 0 And StrComp(frequency, "+" & Chr(13)) = 0 And trunk = False Or StrComp(mode, "00") = 0 And StrComp(frequency, "NG" & Chr(13)) = 0 And trunk = False Then
+            If StrComp(mode, "00") = 0 And StrComp(frequency, "+" & vbCr) = 0 And trunk = False Or StrComp(mode, "00") = 0 And StrComp(frequency, "NG" & vbCr) = 0 And trunk = False Then
                 format = 0
                 tempString = ""
                 squelch = True
             End If
-            If StrComp(mode, "00") = 0 And StrComp(frequency, "-" & Chr(13)) = 0 And trunk = False Then
+            If StrComp(mode, "00") = 0 And StrComp(frequency, "-" & vbCr) = 0 And trunk = False Then
                 format = 0
                 tempString = ""
                 frequency = "Scanning"
@@ -115,7 +115,7 @@ Partial Public Class Form1
         End If
 
 
-        If StrComp(mode2, "upload") = 0 And StrComp(frequency, "OK" & Chr(13)) = 0 Then
+        If StrComp(mode2, "upload") = 0 And StrComp(frequency, "OK" & vbCr) = 0 Then
             getchannel()
             Do While Delay < 1000000                        'delays before switching back to the Frequency_textbox1
                 Delay += 1
@@ -129,7 +129,7 @@ trunking:
 
         ' In trunk mode a "-" reply shows "Scanning" and clears trunk, so the next "-" reply is
         ' handled by the conventional branch above.
-        If StrComp(mode, "00") = 0 And StrComp(frequency, "-" & Chr(13)) = 0 And trunk = True Then
+        If StrComp(mode, "00") = 0 And StrComp(frequency, "-" & vbCr) = 0 And trunk = True Then
             tempString = ""
             frequency = "Scanning"
             trunk = False
@@ -151,9 +151,9 @@ trunking:
         End If
         ' Removes at most 11 carriage returns per call. Delay counts the removals and the loop
         ' leaves once it passes 10, resetting Delay for its next use.
-        While frequency.Contains(Chr(13))
+        While frequency.Contains(vbCr)
             Delay += 1
-            frequency = frequency.Remove(frequency.IndexOf(Chr(13)), 1)
+            frequency = frequency.Remove(frequency.IndexOf(vbCr), 1)
             If Delay > 10 Then
                 Delay = 0
                 Exit While
@@ -237,7 +237,7 @@ trunking:
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
 
         ' Digit keys send KEY02, a space and the digit; Button14 sends 0 the same way.
-        ProCommands = "KEY02 1" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY02 1" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port
             SerialPort1.Write(ProCommands)              'and if its closed display msg box
         Else
@@ -247,7 +247,7 @@ trunking:
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
 
-        ProCommands = "KEY02 2" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY02 2" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port
             SerialPort1.Write(ProCommands)              'and if its closed display msg box
         Else
@@ -257,7 +257,7 @@ trunking:
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
 
-        ProCommands = "KEY02 3" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY02 3" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port
             SerialPort1.Write(ProCommands)              'and if its closed display msg box
         Else
@@ -267,7 +267,7 @@ trunking:
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
 
-        ProCommands = "KEY02 4" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY02 4" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port
             SerialPort1.Write(ProCommands)              'and if its closed display msg box
         Else
@@ -277,7 +277,7 @@ trunking:
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
 
-        ProCommands = "KEY02 5" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY02 5" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port
             SerialPort1.Write(ProCommands)              'and if its closed display msg box
         Else
@@ -287,7 +287,7 @@ trunking:
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
 
-        ProCommands = "KEY02 6" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY02 6" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port
             SerialPort1.Write(ProCommands)              'and if its closed display msg box
         Else
@@ -297,7 +297,7 @@ trunking:
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
 
-        ProCommands = "KEY02 7" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY02 7" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port
             SerialPort1.Write(ProCommands)              'and if its closed display msg box
         Else
@@ -307,7 +307,7 @@ trunking:
 
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
 
-        ProCommands = "KEY02 8" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY02 8" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port
             SerialPort1.Write(ProCommands)              'and if its closed display msg box
         Else
@@ -317,7 +317,7 @@ trunking:
 
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
 
-        ProCommands = "KEY02 9" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY02 9" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port
             SerialPort1.Write(ProCommands)              'and if its closed display msg box
         Else
@@ -327,7 +327,7 @@ trunking:
 
     Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
 
-        ProCommands = "KEY03" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY03" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port
             SerialPort1.Write(ProCommands)              'and if its closed display msg box
         Else
@@ -337,7 +337,7 @@ trunking:
 
     Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
 
-        ProCommands = "KEY02 0" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY02 0" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port
             SerialPort1.Write(ProCommands)              'and if its closed display msg box
         Else
@@ -347,7 +347,7 @@ trunking:
 
     Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
 
-        ProCommands = "KEY04" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY04" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port
             SerialPort1.Write(ProCommands)              'and if its closed display msg box
         Else
@@ -358,7 +358,7 @@ trunking:
     Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
 
         trunk = False
-        ProCommands = "KEY00" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY00" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port
             SerialPort1.Write(ProCommands)              'and if its closed display msg box
             TextBox5.Text = ""                  'clears the textbox
@@ -371,7 +371,7 @@ trunking:
 
     Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
 
-        ProCommands = "KEY01" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY01" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port
             SerialPort1.Write(ProCommands)
             mode = "01"                             'sets mode for manual
@@ -383,7 +383,7 @@ trunking:
 
     Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
 
-        ProCommands = "KEY05" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY05" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port
             SerialPort1.Write(ProCommands)              'and if its closed display msg box
         Else
@@ -393,7 +393,7 @@ trunking:
 
     Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
 
-        ProCommands = "KEY06" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY06" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port
             SerialPort1.Write(ProCommands)              'and if its closed display msg box
         Else
@@ -403,7 +403,7 @@ trunking:
 
     Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
 
-        ProCommands = "KEY07" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY07" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port   
             SerialPort1.Write(ProCommands)
         Else
@@ -420,7 +420,7 @@ trunking:
 
     Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
 
-        ProCommands = "KEY08" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY08" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port   
             SerialPort1.Write(ProCommands)
         Else
@@ -435,7 +435,7 @@ trunking:
 
     Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
 
-        ProCommands = "KEY09" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY09" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port   
             SerialPort1.Write(ProCommands)
         Else
@@ -446,7 +446,7 @@ trunking:
 
     Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
 
-        ProCommands = "KEY10" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY10" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port    
             SerialPort1.Write(ProCommands)
             mode = "02"                 'sets mode for searching
@@ -457,7 +457,7 @@ trunking:
 
     Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
 
-        ProCommands = "KEY11" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY11" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port   
             SerialPort1.Write(ProCommands)
         Else
@@ -467,7 +467,7 @@ trunking:
 
     Private Sub Button27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button27.Click
 
-        ProCommands = "KEY12" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY12" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port         
             SerialPort1.Write(ProCommands)
         Else
@@ -484,7 +484,7 @@ trunking:
         Else
             trunk = False
         End If
-        ProCommands = "KEY13" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY13" & vbCr
 
         If SerialPort1.IsOpen Then              'if serial is open write to serial port 
             SerialPort1.Write(ProCommands)
@@ -496,7 +496,7 @@ trunking:
     Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button25.Click
 
 
-        ProCommands = "KEY14" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "KEY14" & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port
             SerialPort1.Write(ProCommands)
 
@@ -576,14 +576,14 @@ trunking:
             locoutString = "0" & locoutString
         End If
 
-        ProCommands = "PM" & locoutString & " " & fremoutString & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "PM" & locoutString & " " & fremoutString & vbCr
         If SerialPort1.IsOpen Then              'if serial is open write to serial port
             SerialPort1.Write(ProCommands)
         Else
             MsgBox("Serial Port not Opened")    ' to tell the user Serial port is shut
         End If
         If SerialPort1.IsOpen Then              'if serial is open write to serial port
-            SerialPort1.Write("MA " & Chr(13))
+            SerialPort1.Write("MA " & vbCr)
         Else
             MsgBox("Serial Port not Opened")    ' to tell the user Serial port is shut
         End If
@@ -592,7 +592,7 @@ trunking:
 
 
     Private Sub getchannel()
-        ProCommands = "MA" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "MA" & vbCr
         SerialPort1.Write(ProCommands)
         trigger = False
     End Sub
@@ -600,7 +600,7 @@ trunking:
     Private Sub getID()
         count = SerialPort1.BytesToRead
         clrTxt = ""
-        ProCommands = "IC" & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "IC" & vbCr
         SerialPort1.Write(ProCommands)
         trigger = False
     End Sub
@@ -617,7 +617,7 @@ trunking:
             channels(chanCount) = TextBox5.Text
         End If
 
-        If TextBox5.Text.Contains("NG" & Chr(13)) Then
+        If TextBox5.Text.Contains("NG" & vbCr) Then
             TextBox5.Text = TextBox5.Text.Remove(TextBox5.Text.IndexOf("NG"), 2)
         End If
         ' And binds tighter than Or, so an "ID E" reply starts the marquee even when the port is
@@ -656,7 +656,7 @@ trunking:
             Exit Sub
         End If
         If SerialPort1.IsOpen Then              'if serial is open write to serial port or not
-            SerialPort1.Write("MA " & Chr(13))
+            SerialPort1.Write("MA " & vbCr)
             ' Gives one slot per line of TextBox4; Preserve keeps the entries already in range.
             ReDim Preserve channels(TextBox4.Lines.Length - 1) 'set the array
             chanCount = 0 'resets channel count
@@ -670,7 +670,7 @@ trunking:
     Private Sub Form1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         shutdown = True         'the shutdown variable lets the program close
         If SerialPort1.IsOpen Then                  'if the serial port is open,close it
-            ProCommands = "QUN" & Chr(13)           'convert to chr(13) then sends QUIT command to pro 2052
+            ProCommands = "QUN" & vbCr              'sends QUIT command to pro 2052
             SerialPort1.Write(ProCommands)          ' put command in the serial
             ' The message box holds the close until it is dismissed, which gives QUN time to leave
             ' the port before DiscardOutBuffer drops anything not yet sent.
@@ -750,7 +750,7 @@ trunking:
             channel = "0" & channel
         End If
 
-        ProCommands = "PM" & channel & Chr(13)   'converts Chr(13) from decimal to Hex RDX = Carraige Return
+        ProCommands = "PM" & channel & vbCr
         ' A channel above 999 stops the timer instead of being sent. mode2 "upload" makes
         ' freqRecieved and TextBox5_TextChanged treat the replies as channel list data.
         If SerialPort1.IsOpen And channel <= 999 Then              'if serial is open write to serial port
@@ -829,7 +829,7 @@ trunking:
     End Sub
 
     Sub bankChange(ByVal SelectedBankString As String)
-        ProCommands = "SB" & SelectedBankString & Chr(13)
+        ProCommands = "SB" & SelectedBankString & vbCr
         TextBox5.Text = ""
         If SerialPort1.IsOpen Then
             SerialPort1.Write(ProCommands)
