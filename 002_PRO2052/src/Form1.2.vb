@@ -847,7 +847,7 @@ trunking:
             If bankString.Contains("A") = False Then
                 ' bankString keeps the selected letters in click order, so clicking A and then C
                 ' sends "SBAC".
-                bankString = bankString & String.Concat("A")
+                bankString = bankString & "A"
                 bankChange(bankString)
                 RadioButton1.Checked = True
                 bankMemoryA = True
@@ -868,7 +868,7 @@ trunking:
         RadioButton2.Checked = bankMemoryB
         If bankMemoryB = False Then
             If bankString.Contains("B") = False Then
-                bankString = bankString & String.Concat("B")
+                bankString = bankString & "B"
                 bankChange(bankString)
                 RadioButton2.Checked = True
                 bankMemoryB = True
@@ -887,7 +887,7 @@ trunking:
         RadioButton3.Checked = bankMemoryC
         If bankMemoryC = False Then
             If bankString.Contains("C") = False Then
-                bankString = bankString & String.Concat("C")
+                bankString = bankString & "C"
                 bankChange(bankString)
                 RadioButton3.Checked = True
                 bankMemoryC = True
@@ -906,7 +906,7 @@ trunking:
         RadioButton4.Checked = bankMemoryD
         If bankMemoryD = False Then
             If bankString.Contains("D") = False Then
-                bankString = bankString & String.Concat("D")
+                bankString = bankString & "D"
                 bankChange(bankString)
                 RadioButton4.Checked = True
                 bankMemoryD = True
@@ -925,7 +925,7 @@ trunking:
         RadioButton5.Checked = bankMemoryE
         If bankMemoryE = False Then
             If bankString.Contains("E") = False Then
-                bankString = bankString & String.Concat("E")
+                bankString = bankString & "E"
                 bankChange(bankString)
                 RadioButton5.Checked = True
                 bankMemoryE = True
