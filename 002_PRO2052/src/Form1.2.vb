@@ -169,12 +169,12 @@ trunking:
         ' tempString and the joined text is displayed and searched for flags. Only the reply
         ' branches above and the buttons that clear it ever empty tempString.
         tempString += frequency
-        TrunkBool = tempString.Contains("DN")
+        DelayBool = tempString.Contains("DN")
         LockBool = tempString.Contains("LN")
 
         ' A "DN" anywhere in the joined reply shows the Delay label and an "LN" shows the Lockout
         ' label; each label is emptied when its flag is absent.
-        If TrunkBool = True Then
+        If DelayBool = True Then
             DelayString = "Delay"
             ToolStripStatusLabel1.Text = DelayString
         Else : DelayString = ""
