@@ -21,18 +21,12 @@ Partial Public Class Form1
     Sub freqRecieved()
         ' Nothing for an Integer gives 0, so format starts at 0 on every call.
         Dim format As Integer = Nothing
-        Dim GetChannelBool As Boolean
         Dim DelayBool As Boolean
         Dim LockBool As Boolean
-        Dim TrunkBool As Boolean
-        Dim IdBool As Boolean
 
         Delay = 0
         DelayBool = False
         LockBool = False
-        TrunkBool = False
-        IdBool = False
-        GetChannelBool = False
 
 
         ' In upload mode the scan and squelch handling is skipped, and only the OK check after it
@@ -682,9 +676,6 @@ trunking:
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ''vars for the bank Select tab
-        Dim i As Integer = 0 ' counting integer
-        Dim cursor As Integer = 0 'location holder of the current bank name
         ComboBox3.Text = "19200"            'default to set the baud rate correctly
         TextBox5.Text = "Disconnected !!"   'standard message to indicate serial port is disconnected
         Timer1.Enabled = True               'eanbles the hit timer

@@ -536,11 +536,9 @@ Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As Syste
     ''' </summary>
     Private Sub Button35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button35.Click
 
-        Dim vch As Short = 0
         startpos = 0
         endpos = 0
         channel = "0"
-        chanCount = 0
         chanCount = 0
         Button35.Visible = False
         Timer2.Stop()
@@ -648,7 +646,6 @@ Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As Syste
     End Sub
 
     Private Sub Button37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button37.Click
-        Dim tpos As Integer = 0
         Dim channelNum As String = "0"
 
         channelNum = TextBox2.Text
@@ -714,13 +711,10 @@ Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As Syste
         'show how many times a frequency is displayed.
 
 
-        Dim workcount As Integer = 0
-        Dim worknumber As Integer = 0
         Dim linenumb As Integer = 0
         Dim linecoun As Integer = 0
         Dim matchresults As Integer = 0
         Dim workResult() As String = New String(TextBox4.Lines.Length) {}
-        Dim pk As Integer = 0
 
         Dim testResult As Boolean = False
 
@@ -750,7 +744,6 @@ Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As Syste
                 If ts = 0 And channelsF(linenumb) > "" Then
                     matchresults = matchresults + 1
                     If linecoun = linenumb Then
-                        workcount = workcount + 1
                         testResult = True
                     Else
                         ' A later duplicate is blanked so that it neither gets its own count nor
@@ -764,10 +757,8 @@ Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As Syste
                 ' appended. For example, three lines sharing their first 11 characters leave one
                 ' line ending in 3, and the other two become blank.
                 workResult(linecoun) = (channelsF(linecoun) & "  " & CStr(matchresults))
-                workcount = workcount + 1
                 testResult = False
             End If
-            worknumber = worknumber + 1
         Next
         workResult = Array.FindAll(workResult, Function(result) result IsNot Nothing)
         TextBox4.Lines = workResult
@@ -802,7 +793,6 @@ Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As Syste
     ''' </summary>
     Private Sub FixFormat()
         Dim temppos As Integer = 0
-        Dim permString As String = ""
         Dim line As Integer = 0
         Dim templength As Integer = 0
         Dim n As Integer = 0
@@ -836,7 +826,6 @@ Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As Syste
             tp = cnumber.LastIndexOfAny(TextBox4.Lines(line))
             ' Empty lines and lines holding F00000000 are dropped.
             If cnumber = "" Or cnumber.Contains("F00000000") Or tp > 13 Then
-                permString = "Deleted"
                 tempchannel(line) = ""
             Else
                 ' Kept lines are packed from the front, and n counts them.
