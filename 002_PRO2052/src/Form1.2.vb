@@ -7,7 +7,7 @@ Partial Public Class Form1
     Sub messageRecieved()
         ' ReadExisting returns whatever is buffered. Label1 changes only when exactly "+" or "-"
         ' with a carriage return arrived on its own; longer or split reads leave it as it was.
-        messages = SerialPort1.ReadExisting().ToString()
+        messages = SerialPort1.ReadExisting()
         If StrComp(messages, "+" & vbCr) = 0 Then
             messages = "Talking"
             SetTextMsg(messages)
@@ -698,10 +698,10 @@ trunking:
     'the clear text box button
     Private Sub Button31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button31.Click
         Dim x As Integer = 0
-        ' Style 4 is Yes/No and a result of 6 is Yes; any other answer leaves the log as it is.
-        x = MsgBox("Clear text box, are you sure?", 4, "Clear?")
+        ' Any answer other than Yes leaves the log as it is.
+        x = MsgBox("Clear text box, are you sure?", MsgBoxStyle.YesNo, "Clear?")
         Select Case x
-            Case Is = 6
+            Case Is = MsgBoxResult.Yes
                 TextBox4.Text = ""
             Case Else
         End Select
@@ -759,7 +759,7 @@ trunking:
         ' box.
         If startpos > endpos Then                       'if startpos is more than endpost then scanning stops
             '''''''''''''''''''''''''''''''''''''''stuff for the upload channel menu
-            Dim maxarray As Object = channels.Length 'find the length of the array
+            Dim maxarray As Integer = channels.Length 'find the length of the array
             mode2 = ""
             Timer2.Stop()
             channel = "0"

@@ -496,7 +496,7 @@ Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As Syste
     Private Sub Button34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button34.Click
         If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         OpenFileDialog1.CheckPathExists = True
-        Dim Path As String = OpenFileDialog1.FileName.ToString
+        Dim Path As String = OpenFileDialog1.FileName
         Dim DiskText As String
         ' Read errors do not throw here. Err.Number is tested instead, and 53 is the runtime code
         ' for a file that was not found.
