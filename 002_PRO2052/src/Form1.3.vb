@@ -766,24 +766,22 @@ Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As Syste
         '/////////////END OF SORTING///////////////////////////////////////////////////////////////////////////////////////////
         Dim zlinecount As Integer = 0
         Dim znum As Integer = 0
-        Dim channels(0) As String
-        Dim wptr As String = ""
+        Dim sortedLines(0) As String
 
         ' The second pass moves the non-empty lines to the front, trims the empty count off the
         ' end and sorts what remains.
-        ReDim Preserve channels(TextBox4.Lines.Length - 1)
+        ReDim Preserve sortedLines(TextBox4.Lines.Length - 1)
         For znum = 0 To (TextBox4.Lines.Length - 1)
             If Not String.IsNullOrEmpty(TextBox4.Lines(znum)) Then
-                wptr = TextBox4.Lines(znum)
-                channels(zlinecount) = wptr
+                sortedLines(zlinecount) = TextBox4.Lines(znum)
                 zlinecount = zlinecount + 1
             Else
                 emptycount = emptycount + 1
             End If
         Next
-        ReDim Preserve channels(channels.Length - emptycount - 1)
-        Array.Sort(channels)
-        TextBox4.Lines = channels
+        ReDim Preserve sortedLines(sortedLines.Length - emptycount - 1)
+        Array.Sort(sortedLines)
+        TextBox4.Lines = sortedLines
 
     End Sub
 
